@@ -358,6 +358,11 @@ Public Class Form1
         MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyWidth", CStr(Me.Width))
     End Sub
 
+    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' The grab offset inside the form, which Form1_MouseMove subtracts from the cursor.
+        MousePosC = New Point(e.X, e.Y)
+    End Sub
+
     Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         Dim ScreenBounds As Point
         Dim MyMousePos As Point
@@ -380,6 +385,17 @@ Public Class Form1
             Form2.Left = Me.Left
             Form2.Top = Me.Top + Me.Height
         End If
+    End Sub
+
+    Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' The cursor's screen position, the width and the left edge when a grip is pressed.
+        MousePosC = New Point(Control.MousePosition.X, Control.MousePosition.Y)
+        MyCurrentSizeX = Me.Width
+        MyCurrentPosX = Me.Left
+    End Sub
+
+    Private Sub PictureBox2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        PictureBox1_MouseDown(sender, e)
     End Sub
 
     Private Sub PictureBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseUp

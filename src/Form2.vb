@@ -156,6 +156,21 @@ Public Class Form2
         BtnRecycle.Tag = 0
     End Sub
 
+    Private Sub PictureBox4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' The cursor's screen position and the window's size when a grip is pressed.
+        MousePointPL = MousePosition()
+        MyPLPosition.Width = Me.Width
+        MyPLPosition.Height = Me.Height
+    End Sub
+
+    Private Sub PictureBox5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        PictureBox4_MouseDown(sender, e)
+    End Sub
+
+    Private Sub PictureBox8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        PictureBox4_MouseDown(sender, e)
+    End Sub
+
     Private Sub PictureBox4_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox4.MouseMove
         If e.Button = MouseButtons.Left Then
             Dim locCurPos As Point = MousePosition()
