@@ -617,6 +617,7 @@ Public Class Form1
             MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Volume", "-1500")
             MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Loop", "0")
             MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Shuffle", "0")
+            ShuffleCalc(0)
             MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Playlist", "0")
             MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MostTop", "0")
             MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosX", CStr(Me.Left))
@@ -702,10 +703,10 @@ Public Class Form1
             OpenProcedure("default.m3u")
             If Form2.PlayListBox.Items.Count > 0 Then
                 ShuffleCalc(CByte(BtnShuffle.Tag))
-                CurrentPlayFile = Playlist_File(Shuffle(1))
-                CurrentPlayIndex = Shuffle(1)
-                Form2.PlayListBox.SelectedIndex = Shuffle(1)
-                DisplayPlayName = Playlist_Display(Shuffle(1))
+                CurrentPlayFile = Playlist_File(Shuffle(1) - 1)
+                CurrentPlayIndex = Shuffle(1) - 1
+                Form2.PlayListBox.SelectedIndex = Shuffle(1) - 1
+                DisplayPlayName = Playlist_Display(Shuffle(1) - 1)
             End If
         End If
     End Sub
