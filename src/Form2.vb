@@ -25,8 +25,13 @@ Public Class Form2
         Me.Left = Form1.Left
     End Sub
 
+    Private Sub Label1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label1.MouseDown
+        ' The grab offset inside the window, which Label1_MouseMove subtracts from the cursor.
+        MousePosC = New Point(MousePosition.X - Me.Left, MousePosition.Y - Me.Top)
+    End Sub
+
     ' Fenster Bewegen
-    Private Sub Label1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label1.MouseMove
         If e.Button = MouseButtons.Left Then
             ' Snaps to a primary-screen edge within 5 pixels. With a height of 400 on a
             ' 1080-pixel-high screen, any Y from 675 to 685 becomes 680.
