@@ -628,6 +628,8 @@ Public Class Form1
             If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "Volume") Then AxMediaPlayer1.Volume = CInt(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "Volume"))
             If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosX") Then Me.Left = CInt(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosX"))
             If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosY") Then Me.Top = CInt(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosY"))
+            ' Mono centres a CenterScreen form after Load, which would undo the restored position.
+            Me.StartPosition = FormStartPosition.Manual
             If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyWidth") Then Me.Width = CInt(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyWidth"))
             ' The width was just restored, so the controls that are not anchored to the right are
             ' resized to match.
