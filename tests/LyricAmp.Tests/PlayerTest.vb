@@ -14,6 +14,7 @@ Public MustInherit Class PlayerTest
     Implements IDisposable
 
     Private Shared Pump As Control
+    Private Shared Failure As Exception 'what Mono's forms caught, such as an error in Load
     Private ReadOnly HomeFolder As String = Environment.CurrentDirectory
     Protected ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "lyricamp-" & Guid.NewGuid().ToString("N"))
 
@@ -24,6 +25,7 @@ Public MustInherit Class PlayerTest
         Dim UiThread As New Thread(Sub()
                                        Created = New Control()
                                        Created.CreateControl()
+                                       AddHandler Application.ThreadException, Sub(Sender, e) Failure = e.Exception
                                        Ready.Set()
                                        Application.Run()
                                    End Sub)
@@ -73,6 +75,11 @@ Public MustInherit Class PlayerTest
         Catch ex As TargetInvocationException
             ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
         End Try
+        If Failure IsNot Nothing Then
+            Dim Caught As Exception = Failure
+            Failure = Nothing
+            ExceptionDispatchInfo.Capture(Caught).Throw()
+        End If
     End Sub
 
     Protected Shared ReadOnly Property Bar As Form1
