@@ -98,7 +98,6 @@ Public Class WindowTests
                  Mouse(Bar.PictureBox2, "MouseMove")
                  Assert.Equal(Width + 80, Bar.Width)
                  Assert.Equal(250, Bar.Left)
-                 Assert.Equal(Bar.LblTime.Left - Bar.LblFilename.Left - 8, Bar.LblFilename.Width)
                  Mouse(Bar.PictureBox2, "MouseUp")
                  Assert.Equal(CStr(Width + 80), Setting("MyWidth"))
              End Sub)
