@@ -8,10 +8,11 @@ Module MyRegistry
             Return
         End If
 
-        ' Errors such as missing rights are ignored, and the returned key is not closed.
+        ' Errors such as missing rights are ignored.
         Try
             'create a subKey with name of sKey
             Dim RegSave As RegistryKey = key.CreateSubKey(sKey)
+            RegSave.Close()
         Catch
         End Try
     End Sub
@@ -86,7 +87,8 @@ Module MyRegistry
             ' A missing key or value returns "", the same as a stored empty string.
             RegOpen = key.OpenSubKey(sKey, True)
             'return sEntrys value
-            Return CStr(RegOpen.GetValue(sEntry).ToString)
+            ReadValue = CStr(RegOpen.GetValue(sEntry).ToString)
+            RegOpen.Close()
         Catch
             Return ""
         End Try
@@ -101,6 +103,7 @@ Module MyRegistry
             Dim RegOpen As RegistryKey = key.OpenSubKey(sKey, True)
             'if sEntry exist then return true
             Dim sValue As String = RegOpen.GetValue(sEntry).ToString
+            RegOpen.Close()
             Return True
         Catch
             'else return false
