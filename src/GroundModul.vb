@@ -88,7 +88,7 @@ Module GroundModul
         ' True, with its details left in LonlyFileAttribs.
         If InStr(OpenFilename, ".m3u") <> 0 Then
             ' Funktion to read from a M3U list
-            Dim FS5 As New System.IO.FileStream(OpenFilename, IO.FileMode.Open)
+            Dim FS5 As New System.IO.FileStream(OpenFilename, IO.FileMode.Open, IO.FileAccess.Read)
             Dim Reader As New System.IO.StreamReader(FS5)
             Dim readtext As String
             Dim StandartOpen As String
@@ -151,7 +151,7 @@ Module GroundModul
             End Try
         ElseIf InStr(OpenFilename, ".pls") <> 0 Then
             'Funktion to read from a PLS playlist
-            Dim FS2 As New System.IO.FileStream(OpenFilename, IO.FileMode.Open)
+            Dim FS2 As New System.IO.FileStream(OpenFilename, IO.FileMode.Open, IO.FileAccess.Read)
             Dim Reader As New System.IO.StreamReader(FS2)
             Dim readtext As String
             Dim splittH() As String

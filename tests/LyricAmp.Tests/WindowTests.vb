@@ -115,6 +115,15 @@ Public Class WindowTests
                  Assert.Equal(2, List.PlayListBox.Items.Count)
                  Assert.Equal(2, UBound(Shuffle))
                  Assert.Equal(Second, File.ReadAllLines("default.m3u").Last())
+
+                 ' A playlist that another program reads, sharing it for reading only as File.OpenRead does.
+                 File.WriteAllLines("list.m3u", {First})
+                 Using Reader As FileStream = File.OpenRead("list.m3u")
+                     Bar.OpenFileDialog1.FileName = Path.Combine(Folder, "list.m3u")
+                     AnswerDialog()
+                     Mouse(List.BtnAdd, "MouseUp")
+                 End Using
+                 Assert.Equal(3, List.PlayListBox.Items.Count)
              End Sub)
     End Sub
 
