@@ -458,7 +458,7 @@ Public Class Form1
                 ' matches, n_for ends past UBound, so the check below rejects the file.
                 If InStr(FG_Daten, FileType(n_for)) Then Exit For
             Next
-            If n_for >= UBound(FileType) Then Exit Sub
+            If n_for > UBound(FileType) Then Exit Sub
             ' Existiert die Flie auch wirklich?
             If System.IO.File.Exists(FG_Daten) Then
                 If Not OpenProcedure(FG_Daten) Then Exit Sub

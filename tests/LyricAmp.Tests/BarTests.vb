@@ -269,6 +269,10 @@ Public Class BarTests
                  Drop(Bar.LblFilename, Song)
                  Assert.Equal(1, List.PlayListBox.Items.Count)
                  Assert.Equal(Song, Bar.AxMediaPlayer1.FileName)
+
+                 File.WriteAllLines("list.m3u", {Song}) 'the last accepted extension: its tracks are added
+                 Drop(Bar.LblFilename, Path.Combine(Folder, "list.m3u"))
+                 Assert.Equal(2, List.PlayListBox.Items.Count)
              End Sub)
     End Sub
 End Class
