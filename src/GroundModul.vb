@@ -295,17 +295,17 @@ Module GroundModul
         Dim T_Playlist_Name(UBound(Playlist_Name)) As String
         Dim T_Playlist_Display(UBound(Playlist_Display)) As String
 
-        System.Array.Copy(Playlist_File, T_Playlist_File, UBound(Playlist_File))
-        System.Array.Copy(Playlist_Name, T_Playlist_Name, UBound(Playlist_Name))
-        System.Array.Copy(Playlist_Display, T_Playlist_Display, UBound(Playlist_Display))
+        System.Array.Copy(Playlist_File, T_Playlist_File, Playlist_File.Length)
+        System.Array.Copy(Playlist_Name, T_Playlist_Name, Playlist_Name.Length)
+        System.Array.Copy(Playlist_Display, T_Playlist_Display, Playlist_Display.Length)
 
-        Array.Clear(Playlist_File, 0, UBound(Playlist_File))
-        Array.Clear(Playlist_Name, 0, UBound(Playlist_Name))
-        Array.Clear(Playlist_Display, 0, UBound(Playlist_Display))
+        Array.Clear(Playlist_File, 0, Playlist_File.Length)
+        Array.Clear(Playlist_Name, 0, Playlist_Name.Length)
+        Array.Clear(Playlist_Display, 0, Playlist_Display.Length)
 
         Dim I As Integer
         Dim Verz As Integer
-        ' Entries after Entry move down one slot once Verz becomes 1. An Entry outside 0 to 512
+        ' Entries after Entry move down one slot once Verz becomes 1. An Entry outside the arrays
         ' leaves the order unchanged.
         For I = 0 To UBound(Playlist_File)
             If I <> Entry Then
