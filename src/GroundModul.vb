@@ -281,8 +281,13 @@ Module GroundModul
     End Sub
 
     Public Sub DimPlaylist()
-        ' Call right after adding the item to PlayListBox. The arrays hold at most 513 tracks,
-        ' indices 0 to 512.
+        ' Call right after adding the item to PlayListBox. The arrays grow by one when the new row
+        ' is past their end.
+        If Form2.PlayListBox.Items.Count - 1 > UBound(Playlist_File) Then
+            ReDim Preserve Playlist_File(Form2.PlayListBox.Items.Count - 1)
+            ReDim Preserve Playlist_Name(Form2.PlayListBox.Items.Count - 1)
+            ReDim Preserve Playlist_Display(Form2.PlayListBox.Items.Count - 1)
+        End If
         Playlist_File(Form2.PlayListBox.Items.Count - 1) = LonlyFileAttribs(0)
         Playlist_Name(Form2.PlayListBox.Items.Count - 1) = LonlyFileAttribs(1)
         Playlist_Display(Form2.PlayListBox.Items.Count - 1) = LonlyFileAttribs(3)

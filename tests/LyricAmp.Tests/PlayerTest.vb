@@ -46,6 +46,9 @@ Public MustInherit Class PlayerTest
                  CurrentPlayIndex = 0
                  DisplayPlayName = ""
                  Shuffle = Nothing
+                 ReDim Playlist_File(512)
+                 ReDim Playlist_Name(512)
+                 ReDim Playlist_Display(512)
                  TnTron = ""
                  i_TTT_Phase = 0
                  i_TTT_Zaehler1 = 0

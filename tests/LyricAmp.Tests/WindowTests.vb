@@ -137,6 +137,11 @@ Public Class WindowTests
                  Assert.Equal(2, List.PlayListBox.Items.Count)
                  Assert.Equal(2, UBound(Shuffle))
                  Assert.Equal({First, Second}, File.ReadAllLines("default.m3u").Where(Function(Line) Not Line.StartsWith("#")))
+
+                 Drop(List.PlayListBox, Enumerable.Repeat(First, 512).ToArray()) 'the 513th and 514th entries
+                 Assert.Equal(514, List.PlayListBox.Items.Count)
+                 Assert.Equal(First, Playlist_File(513))
+                 Assert.Equal(514, File.ReadAllLines("default.m3u").Count(Function(Line) Not Line.StartsWith("#")))
              End Sub)
     End Sub
 
