@@ -15,16 +15,15 @@ Public Class Form1
         Dim f_minutes, f_seconds As Integer
         Try
             FG_s_Sekunden = CInt(AxMediaPlayer1.CurrentPosition)
-            ' This split assumes the current culture writes the decimal separator as a comma.
-            ' Whole seconds are divided by 60, and the part after the comma becomes seconds: 150 s
-            ' gives "2,5", so 2 minutes and 0.5 × 60 = 30 seconds, shown as "02:30".
-            Dim words As String() = Split(CStr(FG_s_Sekunden / 60), ",")
-            If InStr(CStr(FG_s_Sekunden / 60), ",") = 0 Then
+            ' Whole seconds are divided by 60, and the part after the decimal separator becomes
+            ' seconds: 150 s gives "2,5", so 2 minutes and 0.5 × 60 = 30 seconds, shown as "02:30".
+            Dim words As String() = Split(CStr(FG_s_Sekunden / 60), DecimalSep)
+            If InStr(CStr(FG_s_Sekunden / 60), DecimalSep) = 0 Then
                 f_minutes = CInt(CStr(FG_s_Sekunden / 60))
                 f_seconds = 0
             Else
                 f_minutes = CInt(words(0))
-                f_seconds = CInt(CStr(CInt((CDbl("0," & words(1)) / 100) * 60 * 100)))
+                f_seconds = CInt(CStr(CInt((CDbl("0" & DecimalSep & words(1)) / 100) * 60 * 100)))
             End If
         Catch ex As Exception
             f_minutes = 0
@@ -315,9 +314,10 @@ Public Class Form1
             If (e.X >= 0 And e.X <= ProgressBar1.Width) Then FG_s_sekunden = e.X
             AxMediaPlayer1.CurrentPosition = (AxMediaPlayer1.Duration / ProgressBar1.Width) * FG_s_sekunden
             Try
-                Dim words As String() = Split(CStr(AxMediaPlayer1.CurrentPosition / 60), ",")
+                Dim words As String() = Split(CStr(AxMediaPlayer1.CurrentPosition / 60), DecimalSep)
                 f_minutes = CInt(words(0))
-                FG_s_sekunden = CInt(Mid(CStr(CDbl("0," & words(1)) / 100 * 60), 3, 2))
+                ' The first two digits after the separator are the seconds; "0,3" is padded to 30.
+                FG_s_sekunden = CInt(Mid(CStr(CDbl("0" & DecimalSep & words(1)) / 100 * 60) & "0", 3, 2))
             Catch ex As Exception
                 f_minutes = 0
                 FG_s_sekunden = 0

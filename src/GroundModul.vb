@@ -43,6 +43,7 @@ Module GroundModul
     ''' Command-line arguments, read once at module initialization.
     ''' </summary>
     Public TnTron As String = Command()
+    Public DecimalSep As String = Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator 'as CStr writes it
 
     Public Function OpenProcedure(ByVal OpenFilename As String) As Boolean
         Dim a() As String 'array for file information
@@ -207,12 +208,11 @@ Module GroundModul
                 d = DLength / 60
 
 
-                ' The fraction is found by splitting the text of d at a comma, so this expects a
-                ' culture whose decimal separator is a comma. A whole number of minutes has no
-                ' comma and gives 0 seconds.
-                MinSpl = Split(d, ",")
+                ' The fraction is found by splitting the text of d at the culture's decimal
+                ' separator. A whole number of minutes has none and gives 0 seconds.
+                MinSpl = Split(d, DecimalSep)
 
-                If InStr(d, ",") = 0 Then
+                If InStr(d, DecimalSep) = 0 Then
 
                     Minuten = d
                     Sekunden = 0
@@ -224,7 +224,7 @@ Module GroundModul
                     ' The fraction is rebuilt as a number and turned into seconds; the /100 and
                     ' *100 cancel. Example: 200 s gives d = 3.333…, so 0.333… * 60 = 19.99…, which
                     ' rounds to 20 and shows [03:20].
-                    SekundenPre = (("0," & MinSpl(1)) / 100 * 60) * 100
+                    SekundenPre = (("0" & DecimalSep & MinSpl(1)) / 100 * 60) * 100
 
                     Sekunden = SekundenPre
                 End If
