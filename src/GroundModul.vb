@@ -165,10 +165,10 @@ Module GroundModul
                     If Mid(readtext, 1, 4) = "File" Then
                         splittH = Split(readtext, "=")
                         ' Only lines starting with "File" are read. The path is the text after
-                        ' "="; one without a drive letter is taken as rooted on C:, relative ones
-                        ' included.
+                        ' "="; one starting at "\" is taken as rooted on C:, and one with no drive
+                        ' as relative to the playlist's folder.
                         If Mid(splittH(1), 2, 1) <> ":" Then
-                            If OpenProcedure("C:" + splittH(1)) Then
+                            If OpenProcedure(If(Mid(splittH(1), 1, 1) = "\", "C:", Left(OpenFilename, InStrRev(OpenFilename, "\"))) + splittH(1)) Then
                                 Form2.PlayListBox.Items.Add(LonlyFileAttribs(3))
                                 DimPlaylist()
                                 Form2.PlayListBox.Update()
