@@ -335,7 +335,7 @@ Public Class Form1
     Private Sub ProgressBar2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar2.MouseUp
         ProgressBar2.ForeColor = Color.DeepSkyBlue
         ' The volume is saved once, when the drag ends.
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Volume", CStr(AxMediaPlayer1.Volume))
+        MyRegistry.SaveValue(MyKey, "Volume", CStr(AxMediaPlayer1.Volume))
     End Sub
 
     Private Sub ProgressBar2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar2.MouseMove
@@ -353,9 +353,9 @@ Public Class Form1
     Private Sub Form1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         ' Position and width are saved when a drag of the form ends. The grip handlers save the
         ' same values after a resize.
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosX", CStr(Me.Left))
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosY", CStr(Me.Top))
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyWidth", CStr(Me.Width))
+        MyRegistry.SaveValue(MyKey, "MyPosX", CStr(Me.Left))
+        MyRegistry.SaveValue(MyKey, "MyPosY", CStr(Me.Top))
+        MyRegistry.SaveValue(MyKey, "MyWidth", CStr(Me.Width))
     End Sub
 
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
@@ -399,9 +399,9 @@ Public Class Form1
     End Sub
 
     Private Sub PictureBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseUp
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosX", CStr(Me.Left))
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosY", CStr(Me.Top))
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyWidth", CStr(Me.Width))
+        MyRegistry.SaveValue(MyKey, "MyPosX", CStr(Me.Left))
+        MyRegistry.SaveValue(MyKey, "MyPosY", CStr(Me.Top))
+        MyRegistry.SaveValue(MyKey, "MyWidth", CStr(Me.Width))
     End Sub
 
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
@@ -428,9 +428,9 @@ Public Class Form1
     End Sub
 
     Private Sub PictureBox2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseUp
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosX", CStr(Me.Left))
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosY", CStr(Me.Top))
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyWidth", CStr(Me.Width))
+        MyRegistry.SaveValue(MyKey, "MyPosX", CStr(Me.Left))
+        MyRegistry.SaveValue(MyKey, "MyPosY", CStr(Me.Top))
+        MyRegistry.SaveValue(MyKey, "MyWidth", CStr(Me.Width))
     End Sub
 
     Private Sub PictureBox2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseMove
@@ -494,7 +494,7 @@ Public Class Form1
             Form2.TopMost = True
             BtnTopmost.BackColor = Color.DarkOrange
             BtnTopmost.Tag = 1
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MostTop", CStr(BtnTopmost.Tag))
+            MyRegistry.SaveValue(MyKey, "MostTop", CStr(BtnTopmost.Tag))
             Exit Sub
         End If
         If BtnTopmost.Tag = 1 Then
@@ -502,7 +502,7 @@ Public Class Form1
             Form2.TopMost = False
             BtnTopmost.BackColor = Color.DodgerBlue
             BtnTopmost.Tag = 0
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MostTop", CStr(BtnTopmost.Tag))
+            MyRegistry.SaveValue(MyKey, "MostTop", CStr(BtnTopmost.Tag))
             Exit Sub
         End If
     End Sub
@@ -516,13 +516,13 @@ Public Class Form1
             Form2.Show()
             BtnPlaylist.BackColor = Color.DarkOrange
             BtnPlaylist.Tag = 1
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Playlist", CStr(BtnPlaylist.Tag))
+            MyRegistry.SaveValue(MyKey, "Playlist", CStr(BtnPlaylist.Tag))
             Exit Sub
         ElseIf BtnPlaylist.Tag = 1 Then
             Form2.Hide()
             BtnPlaylist.BackColor = Color.DodgerBlue
             BtnPlaylist.Tag = 0
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Playlist", CStr(BtnPlaylist.Tag))
+            MyRegistry.SaveValue(MyKey, "Playlist", CStr(BtnPlaylist.Tag))
             Exit Sub
         End If
     End Sub
@@ -534,13 +534,13 @@ Public Class Form1
             BtnShuffle.BackColor = Color.DarkOrange
             BtnShuffle.Tag = 1
             ShuffleCalc(1)
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Shuffle", CStr(BtnShuffle.Tag))
+            MyRegistry.SaveValue(MyKey, "Shuffle", CStr(BtnShuffle.Tag))
             Exit Sub
         ElseIf BtnShuffle.Tag = 1 Then
             BtnShuffle.BackColor = Color.DodgerBlue
             BtnShuffle.Tag = 0
             ShuffleCalc(0)
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Shuffle", CStr(BtnShuffle.Tag))
+            MyRegistry.SaveValue(MyKey, "Shuffle", CStr(BtnShuffle.Tag))
             Exit Sub
         End If
     End Sub
@@ -552,19 +552,19 @@ Public Class Form1
             BtnLoop.BackColor = Color.DarkOrange
             BtnLoop.BackgroundImage = My.Resources.Resources._loop
             BtnLoop.Tag = 1
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Loop", CStr(BtnLoop.Tag))
+            MyRegistry.SaveValue(MyKey, "Loop", CStr(BtnLoop.Tag))
             Exit Sub
         ElseIf BtnLoop.Tag = 1 Then
             BtnLoop.BackColor = Color.DarkOrange
             BtnLoop.BackgroundImage = My.Resources.Resources.loop1
             BtnLoop.Tag = 2
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Loop", CStr(BtnLoop.Tag))
+            MyRegistry.SaveValue(MyKey, "Loop", CStr(BtnLoop.Tag))
             Exit Sub
         ElseIf BtnLoop.Tag = 2 Then
             BtnLoop.BackColor = Color.DodgerBlue
             BtnLoop.BackgroundImage = My.Resources.Resources._loop
             BtnLoop.Tag = 0
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Loop", CStr(BtnLoop.Tag))
+            MyRegistry.SaveValue(MyKey, "Loop", CStr(BtnLoop.Tag))
             Exit Sub
         End If
     End Sub
@@ -586,7 +586,7 @@ Public Class Form1
             End If
         End If
         ProgressBar2.Value = AxMediaPlayer1.Volume + 6000
-        MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Volume", CStr(AxMediaPlayer1.Volume))
+        MyRegistry.SaveValue(MyKey, "Volume", CStr(AxMediaPlayer1.Volume))
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -612,64 +612,64 @@ Public Class Form1
         Form2.Left = Me.Left
 
         ' On first run, the settings key is created with defaults. The starting volume is -1500.
-        If Not MyRegistry.IsKey("Software\Zallaro productions\pelvavio-LyricAmp") Then
-            MyRegistry.CreateKey("Software\Zallaro productions\pelvavio-LyricAmp")
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Volume", "-1500")
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Loop", "0")
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Shuffle", "0")
+        If Not MyRegistry.IsKey(MyKey) Then
+            MyRegistry.CreateKey(MyKey)
+            MyRegistry.SaveValue(MyKey, "Volume", "-1500")
+            MyRegistry.SaveValue(MyKey, "Loop", "0")
+            MyRegistry.SaveValue(MyKey, "Shuffle", "0")
             ShuffleCalc(0)
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Playlist", "0")
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MostTop", "0")
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosX", CStr(Me.Left))
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosY", CStr(Me.Top))
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyWidth", CStr(Me.Width))
-            MyRegistry.SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "PL-Entry", "")
-        ElseIf MyRegistry.IsKey("Software\Zallaro productions\pelvavio-LyricAmp") Then
-            If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "Volume") Then AxMediaPlayer1.Volume = CInt(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "Volume"))
-            If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosX") Then Me.Left = CInt(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosX"))
-            If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosY") Then Me.Top = CInt(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyPosY"))
+            MyRegistry.SaveValue(MyKey, "Playlist", "0")
+            MyRegistry.SaveValue(MyKey, "MostTop", "0")
+            MyRegistry.SaveValue(MyKey, "MyPosX", CStr(Me.Left))
+            MyRegistry.SaveValue(MyKey, "MyPosY", CStr(Me.Top))
+            MyRegistry.SaveValue(MyKey, "MyWidth", CStr(Me.Width))
+            MyRegistry.SaveValue(MyKey, "PL-Entry", "")
+        ElseIf MyRegistry.IsKey(MyKey) Then
+            If MyRegistry.IsValue(MyKey, "Volume") Then AxMediaPlayer1.Volume = CInt(MyRegistry.ReadValue(MyKey, "Volume"))
+            If MyRegistry.IsValue(MyKey, "MyPosX") Then Me.Left = CInt(MyRegistry.ReadValue(MyKey, "MyPosX"))
+            If MyRegistry.IsValue(MyKey, "MyPosY") Then Me.Top = CInt(MyRegistry.ReadValue(MyKey, "MyPosY"))
             ' Mono centres a CenterScreen form after Load, which would undo the restored position.
             Me.StartPosition = FormStartPosition.Manual
-            If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyWidth") Then Me.Width = CInt(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "MyWidth"))
+            If MyRegistry.IsValue(MyKey, "MyWidth") Then Me.Width = CInt(MyRegistry.ReadValue(MyKey, "MyWidth"))
             ' The width was just restored, so the controls that are not anchored to the right are
             ' resized to match.
             LblFilename.Width = LblTime.Left - LblFilename.Left() - 8
             ProgressBar1.Width = ProgressBar2.Left - ProgressBar1.Left() - 8
             Me.Update()
-            If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "Loop") Then
+            If MyRegistry.IsValue(MyKey, "Loop") Then
                 ' Any stored value other than those listed leaves the Tag at 0. A non-numeric
                 ' value makes CDbl throw.
-                If CDbl(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "Loop")) = 0 Then
+                If CDbl(MyRegistry.ReadValue(MyKey, "Loop")) = 0 Then
                     BtnLoop.BackColor = Color.DodgerBlue
                     BtnLoop.BackgroundImage = My.Resources.Resources._loop
                     BtnLoop.Tag = 0
-                ElseIf CDbl(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "Loop")) = 1 Then
+                ElseIf CDbl(MyRegistry.ReadValue(MyKey, "Loop")) = 1 Then
                     BtnLoop.BackColor = Color.DarkOrange
                     BtnLoop.BackgroundImage = My.Resources.Resources._loop
                     BtnLoop.Tag = 1
-                ElseIf CDbl(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "Loop")) = 2 Then
+                ElseIf CDbl(MyRegistry.ReadValue(MyKey, "Loop")) = 2 Then
                     BtnLoop.BackColor = Color.DarkOrange
                     BtnLoop.BackgroundImage = My.Resources.Resources.loop1
                     BtnLoop.Tag = 2
                 End If
             End If
-            If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "Shuffle") Then
-                If CDbl(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "Shuffle")) = 0 Then
+            If MyRegistry.IsValue(MyKey, "Shuffle") Then
+                If CDbl(MyRegistry.ReadValue(MyKey, "Shuffle")) = 0 Then
                     BtnShuffle.BackColor = Color.DodgerBlue
                     BtnShuffle.Tag = 0
                     ShuffleCalc(0)
-                ElseIf CDbl(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "Shuffle")) = 1 Then
+                ElseIf CDbl(MyRegistry.ReadValue(MyKey, "Shuffle")) = 1 Then
                     BtnShuffle.BackColor = Color.DarkOrange
                     BtnShuffle.Tag = 1
                     ShuffleCalc(1)
                 End If
             End If
-            If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "Playlist") Then
-                If CDbl(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "Playlist")) = 0 Then
+            If MyRegistry.IsValue(MyKey, "Playlist") Then
+                If CDbl(MyRegistry.ReadValue(MyKey, "Playlist")) = 0 Then
                     Form2.Hide()
                     BtnPlaylist.BackColor = Color.DodgerBlue
                     BtnPlaylist.Tag = 0
-                ElseIf CDbl(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "Playlist")) = 1 Then
+                ElseIf CDbl(MyRegistry.ReadValue(MyKey, "Playlist")) = 1 Then
                     Form2.Top = Me.Top + Me.Height
                     Form2.Left = Me.Left
                     Form2.Show()
@@ -677,13 +677,13 @@ Public Class Form1
                     BtnPlaylist.Tag = 1
                 End If
             End If
-            If MyRegistry.IsValue("Software\Zallaro productions\pelvavio-LyricAmp", "MostTop") Then
-                If CDbl(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "MostTop")) = 0 Then
+            If MyRegistry.IsValue(MyKey, "MostTop") Then
+                If CDbl(MyRegistry.ReadValue(MyKey, "MostTop")) = 0 Then
                     Me.TopMost = False
                     Form2.TopMost = False
                     BtnTopmost.BackColor = Color.DodgerBlue
                     BtnTopmost.Tag = 0
-                ElseIf CDbl(MyRegistry.ReadValue("Software\Zallaro productions\pelvavio-LyricAmp", "MostTop")) = 1 Then
+                ElseIf CDbl(MyRegistry.ReadValue(MyKey, "MostTop")) = 1 Then
                     Me.TopMost = True
                     Form2.TopMost = True
                     BtnTopmost.BackColor = Color.DarkOrange

@@ -143,7 +143,7 @@ Public Class Form2
         BtnPLClose.BackgroundImage = My.Resources.b_close
         BtnPLClose.Tag = 0
         ' Tag is already 0 here, so this always stores "0" (hidden).
-        SaveValue("Software\Zallaro productions\pelvavio-LyricAmp", "Playlist", CStr(BtnPLClose.Tag))
+        SaveValue(MyKey, "Playlist", CStr(BtnPLClose.Tag))
     End Sub
 
     Private Sub BtnRecycle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BtnRecycle.MouseDown
