@@ -51,7 +51,7 @@ Public Class Form1
                         PlayingProd(CurrentPlayFile)
                     Else
                         If BtnLoop.Tag = 0 Then
-                            BtnPlay.BackgroundImage = My.Resources.Resources.b_Forward
+                            BtnPlay.BackgroundImage = My.Resources.b_Forward
                             ProgressBar1.Value = 0
                             LblTime.Text = ""
                             SndTimer.Enabled = False
@@ -87,9 +87,9 @@ Public Class Form1
         ' BtnPlay.Tag means 0 = stopped, 1 = playing and 2 = paused. Mouse down only shows the
         ' pressed image.
         If BtnPlay.Tag = 0 Then
-            BtnPlay.BackgroundImage = My.Resources.Resources.o_Forward
+            BtnPlay.BackgroundImage = My.Resources.o_Forward
         ElseIf BtnPlay.Tag <> 0 Then
-            BtnPlay.BackgroundImage = My.Resources.Resources.o_pause
+            BtnPlay.BackgroundImage = My.Resources.o_pause
         End If
     End Sub
 
@@ -107,25 +107,25 @@ Public Class Form1
                         DisplayPlayName = Playlist_Display(0)
                         PlayingProd(CurrentPlayFile)
                     Else
-                        BtnPlay.BackgroundImage = My.Resources.Resources.b_Forward
+                        BtnPlay.BackgroundImage = My.Resources.b_Forward
                     End If
                 End If
             End If
         ElseIf BtnPlay.Tag = 1 Then
             AxMediaPlayer1.Pause()
-            BtnPlay.BackgroundImage = My.Resources.Resources.b_Forward
+            BtnPlay.BackgroundImage = My.Resources.b_Forward
             SndTimer.Enabled = False
             BtnPlay.Tag = 2
         ElseIf BtnPlay.Tag = 2 Then
             AxMediaPlayer1.Play()
-            BtnPlay.BackgroundImage = My.Resources.Resources.b_pause
+            BtnPlay.BackgroundImage = My.Resources.b_pause
             SndTimer.Enabled = True
             BtnPlay.Tag = 1
         End If
     End Sub
 
     Private Sub BtnStop_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BtnStop.MouseDown
-        BtnStop.BackgroundImage = My.Resources.Resources.o_stop
+        BtnStop.BackgroundImage = My.Resources.o_stop
     End Sub
 
     Private Sub BtnStop_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BtnStop.MouseUp
@@ -133,15 +133,15 @@ Public Class Form1
         ' its beginning.
         AxMediaPlayer1.Stop()
         ProgressBar1.Value = 0
-        BtnStop.BackgroundImage = My.Resources.Resources.b_stop
+        BtnStop.BackgroundImage = My.Resources.b_stop
         LblTime.Visible = False
-        BtnPlay.BackgroundImage = My.Resources.Resources.b_Forward
+        BtnPlay.BackgroundImage = My.Resources.b_Forward
         SndTimer.Enabled = False
         BtnPlay.Tag = 0
     End Sub
 
     Private Sub BtnNext_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BtnNext.MouseDown
-        BtnNext.BackgroundImage = My.Resources.Resources.o_Forward_01
+        BtnNext.BackgroundImage = My.Resources.o_Forward_01
     End Sub
 
     ''' <summary>
@@ -159,7 +159,7 @@ Public Class Form1
                     PlayingProd(CurrentPlayFile)
                 Else
                     If BtnLoop.Tag = 0 Then
-                        BtnPlay.BackgroundImage = My.Resources.Resources.b_Forward
+                        BtnPlay.BackgroundImage = My.Resources.b_Forward
                         ProgressBar1.Value = 0
                         LblTime.Text = ""
                         SndTimer.Enabled = False
@@ -177,11 +177,11 @@ Public Class Form1
                 AxMediaPlayer1.Play()
             End If
         End If
-        BtnNext.BackgroundImage = My.Resources.Resources.b_Forward_01
+        BtnNext.BackgroundImage = My.Resources.b_Forward_01
     End Sub
 
     Private Sub BtnPrev_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BtnPrev.MouseDown
-        BtnPrev.BackgroundImage = My.Resources.Resources.o_Backward_01
+        BtnPrev.BackgroundImage = My.Resources.o_Backward_01
     End Sub
 
     Private Sub BtnPrev_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BtnPrev.MouseUp
@@ -194,7 +194,7 @@ Public Class Form1
                     PlayingProd(CurrentPlayFile)
                 Else
                     If BtnLoop.Tag = 0 Then
-                        BtnPlay.BackgroundImage = My.Resources.Resources.b_Forward
+                        BtnPlay.BackgroundImage = My.Resources.b_Forward
                         ProgressBar1.Value = 0
                         LblTime.Text = ""
                         SndTimer.Enabled = False
@@ -215,11 +215,11 @@ Public Class Form1
                 AxMediaPlayer1.Play()
             End If
         End If
-        BtnPrev.BackgroundImage = My.Resources.Resources.b_Backward_01
+        BtnPrev.BackgroundImage = My.Resources.b_Backward_01
     End Sub
 
     Private Sub BtnOpen_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BtnOpen.MouseDown
-        BtnOpen.BackgroundImage = My.Resources.Resources.o_open
+        BtnOpen.BackgroundImage = My.Resources.o_open
     End Sub
 
     Private Sub BtnOpen_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BtnOpen.MouseUp
@@ -236,13 +236,13 @@ Public Class Form1
             DisplayPlayName = LonlyFileAttribs(3)
             PlayingProd(CurrentPlayFile)
         Else
-            BtnOpen.BackgroundImage = My.Resources.Resources.b_open
+            BtnOpen.BackgroundImage = My.Resources.b_open
         End If
-        BtnOpen.BackgroundImage = My.Resources.Resources.b_open
+        BtnOpen.BackgroundImage = My.Resources.b_open
     End Sub
 
     Private Sub BtnClose_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BtnClose.MouseDown
-        BtnClose.BackgroundImage = My.Resources.Resources.o_close
+        BtnClose.BackgroundImage = My.Resources.o_close
     End Sub
 
     Private Sub BtnClose_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BtnClose.MouseUp
@@ -550,19 +550,19 @@ Public Class Form1
         ' differ only in their image.
         If BtnLoop.Tag = 0 Then
             BtnLoop.BackColor = Color.DarkOrange
-            BtnLoop.BackgroundImage = My.Resources.Resources._loop
+            BtnLoop.BackgroundImage = My.Resources._loop
             BtnLoop.Tag = 1
             MyRegistry.SaveValue(MyKey, "Loop", CStr(BtnLoop.Tag))
             Exit Sub
         ElseIf BtnLoop.Tag = 1 Then
             BtnLoop.BackColor = Color.DarkOrange
-            BtnLoop.BackgroundImage = My.Resources.Resources.loop1
+            BtnLoop.BackgroundImage = My.Resources.loop1
             BtnLoop.Tag = 2
             MyRegistry.SaveValue(MyKey, "Loop", CStr(BtnLoop.Tag))
             Exit Sub
         ElseIf BtnLoop.Tag = 2 Then
             BtnLoop.BackColor = Color.DodgerBlue
-            BtnLoop.BackgroundImage = My.Resources.Resources._loop
+            BtnLoop.BackgroundImage = My.Resources._loop
             BtnLoop.Tag = 0
             MyRegistry.SaveValue(MyKey, "Loop", CStr(BtnLoop.Tag))
             Exit Sub
@@ -641,15 +641,15 @@ Public Class Form1
                 ' value makes CDbl throw.
                 If CDbl(MyRegistry.ReadValue(MyKey, "Loop")) = 0 Then
                     BtnLoop.BackColor = Color.DodgerBlue
-                    BtnLoop.BackgroundImage = My.Resources.Resources._loop
+                    BtnLoop.BackgroundImage = My.Resources._loop
                     BtnLoop.Tag = 0
                 ElseIf CDbl(MyRegistry.ReadValue(MyKey, "Loop")) = 1 Then
                     BtnLoop.BackColor = Color.DarkOrange
-                    BtnLoop.BackgroundImage = My.Resources.Resources._loop
+                    BtnLoop.BackgroundImage = My.Resources._loop
                     BtnLoop.Tag = 1
                 ElseIf CDbl(MyRegistry.ReadValue(MyKey, "Loop")) = 2 Then
                     BtnLoop.BackColor = Color.DarkOrange
-                    BtnLoop.BackgroundImage = My.Resources.Resources.loop1
+                    BtnLoop.BackgroundImage = My.Resources.loop1
                     BtnLoop.Tag = 2
                 End If
             End If
