@@ -78,7 +78,7 @@ Public Class Form1
         End Try
 
         ' Label1 is created hidden, so this text is not seen unless it is made visible.
-        Label1.Text = CStr(OldSee) & ":" & CStr(FG_s_Sekunden)
+        Label1.Text = CStr(CurrentPlayLength) & ":" & CStr(FG_s_Sekunden)
         ' Forces an immediate repaint, because this runs every 10 ms.
         Me.Update()
     End Sub
@@ -406,15 +406,15 @@ Public Class Form1
 
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
         Dim MyMousePos As Point
-        Dim SponseMouseMove As Point
+        Dim DragOffset As Point
         If e.Button = MouseButtons.Left Then
             MyMousePos = New Point(Control.MousePosition.X, Control.MousePosition.Y)
-            SponseMouseMove.X = MyMousePos.X - MousePosC.X
+            DragOffset.X = MyMousePos.X - MousePosC.X
             ' Dragging the left grip to the left widens the form and moves its left edge. Dragging
             ' right only narrows the form while Left stays at the starting position.
-            Me.Width = MyCurrentSizeX - (SponseMouseMove.X)
-            If (MyCurrentPosX + SponseMouseMove.X <= MyCurrentPosX) Then
-                Me.Left = MyCurrentPosX + SponseMouseMove.X
+            Me.Width = MyCurrentSizeX - (DragOffset.X)
+            If (MyCurrentPosX + DragOffset.X <= MyCurrentPosX) Then
+                Me.Left = MyCurrentPosX + DragOffset.X
             Else
                 Me.Left = MyCurrentPosX
             End If
@@ -435,11 +435,11 @@ Public Class Form1
 
     Private Sub PictureBox2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseMove
         Dim MyMousePos As Point
-        Dim SponseMouseMove As Point
+        Dim DragOffset As Point
         If e.Button = MouseButtons.Left Then
             MyMousePos = New Point(Control.MousePosition.X, Control.MousePosition.Y)
-            SponseMouseMove.X = MyMousePos.X - MousePosC.X
-            Me.Width = MyCurrentSizeX + SponseMouseMove.X
+            DragOffset.X = MyMousePos.X - MousePosC.X
+            Me.Width = MyCurrentSizeX + DragOffset.X
             LblFilename.Width = LblTime.Left - LblFilename.Left() - 8
             ProgressBar1.Width = ProgressBar2.Left - ProgressBar1.Left() - 8
             Form2.Left = Me.Left
@@ -692,9 +692,9 @@ Public Class Form1
             End If
         End If
 
-        ' Any quotation marks are removed from TnTron before opening. The entry is added without
-        ' clearing the list.
-        If OpenProcedure(Replace(TnTron, Chr(34), "")) Then
+        ' Any quotation marks are removed from CommandLine before opening. The entry is added
+        ' without clearing the list.
+        If OpenProcedure(Replace(CommandLine, Chr(34), "")) Then
             Form2.PlayListBox.Items.Add(LonlyFileAttribs(3))
             DimPlaylist()
             CurrentPlayFile = LonlyFileAttribs(0)

@@ -35,15 +35,15 @@ Public Class Form2
         If e.Button = MouseButtons.Left Then
             ' Snaps to a primary-screen edge within 5 pixels. With a height of 400 on a
             ' 1080-pixel-high screen, any Y from 675 to 685 becomes 680.
-            Dim ScreenSzie As Point = New Point(My.Computer.Screen.Bounds.Width, My.Computer.Screen.Bounds.Height)
+            Dim ScreenSize As Point = New Point(My.Computer.Screen.Bounds.Width, My.Computer.Screen.Bounds.Height)
             Dim locCurPos As Point = MousePosition()
             Dim DesktopPos As Point
             DesktopPos.Y = locCurPos.Y - MousePosC.Y
             DesktopPos.X = locCurPos.X - MousePosC.X
             If (DesktopPos.Y <= 5 And DesktopPos.Y >= -5) Then DesktopPos.Y = 0 ' oben
-            If (DesktopPos.Y <= ScreenSzie.Y - Me.Height + 5 And DesktopPos.Y >= ScreenSzie.Y - Me.Height - 5) Then DesktopPos.Y = ScreenSzie.Y - Me.Height ' unten
+            If (DesktopPos.Y <= ScreenSize.Y - Me.Height + 5 And DesktopPos.Y >= ScreenSize.Y - Me.Height - 5) Then DesktopPos.Y = ScreenSize.Y - Me.Height ' unten
             If (DesktopPos.X <= 5 And DesktopPos.X >= -5) Then DesktopPos.X = 0 ' links
-            If (DesktopPos.X <= ScreenSzie.X - Me.Width + 5 And DesktopPos.X >= ScreenSzie.X - Me.Width - 5) Then DesktopPos.X = ScreenSzie.X - Me.Width ' rechts
+            If (DesktopPos.X <= ScreenSize.X - Me.Width + 5 And DesktopPos.X >= ScreenSize.X - Me.Width - 5) Then DesktopPos.X = ScreenSize.X - Me.Width ' rechts
             Me.Top = DesktopPos.Y
             Me.Left = DesktopPos.X
         End If

@@ -38,11 +38,11 @@ Module GroundModul
     Public Shuffle() As Integer 'used for random play
     Public MyPLPosition As Position 'WindowPosition regarding playlist
     Public MousePointPL As Point
-    Public OldSee As Integer
+    Public CurrentPlayLength As Integer
     ''' <summary>
     ''' Command-line arguments, read once at module initialization.
     ''' </summary>
-    Public TnTron As String = Command()
+    Public CommandLine As String = Command()
     Public DecimalSep As String = Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator 'as CStr writes it
 
     Public Function OpenProcedure(ByVal OpenFilename As String) As Boolean
@@ -266,11 +266,11 @@ Module GroundModul
 
     Public Sub PlayingProd(ByVal OpenFilename As String)
         Form1.BtnOpen.BackgroundImage = My.Resources.b_open
-        ' Set DisplayPlayName first. The progress bar maximum and OldSee both take the track
-        ' length in seconds.
+        ' Set DisplayPlayName first. The progress bar maximum and CurrentPlayLength both take the
+        ' track length in seconds.
         Form1.AxMediaPlayer1.FileName = OpenFilename 'open the file
         Form1.ProgressBar1.Maximum = Form1.AxMediaPlayer1.Duration
-        OldSee = Form1.AxMediaPlayer1.Duration
+        CurrentPlayLength = Form1.AxMediaPlayer1.Duration
 
         Form1.BtnPlay.BackgroundImage = My.Resources.b_pause
         Form1.LblFilename.Text = DisplayPlayName

@@ -49,7 +49,7 @@ Public MustInherit Class PlayerTest
                  ReDim Playlist_File(512)
                  ReDim Playlist_Name(512)
                  ReDim Playlist_Display(512)
-                 TnTron = ""
+                 CommandLine = ""
                  i_TTT_Phase = 0
                  i_TTT_Zaehler1 = 0
                  i_TTT_Zaehler2 = 0
@@ -99,7 +99,7 @@ Public MustInherit Class PlayerTest
 
     ''' <summary>Starts the bar as the program does, with Argument as its command line.</summary>
     Protected Shared Sub Start(Optional ByVal Argument As String = "")
-        TnTron = Argument
+        CommandLine = Argument
         Bar.Show()
     End Sub
 
