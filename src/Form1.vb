@@ -19,11 +19,11 @@ Public Class Form1
             ' seconds: 150 s gives "2,5", so 2 minutes and 0.5 × 60 = 30 seconds, shown as "02:30".
             Dim words As String() = Split(CStr(FG_s_Sekunden / 60), DecimalSep)
             If InStr(CStr(FG_s_Sekunden / 60), DecimalSep) = 0 Then
-                f_minutes = CInt(CStr(FG_s_Sekunden / 60))
+                f_minutes = CInt(FG_s_Sekunden / 60)
                 f_seconds = 0
             Else
                 f_minutes = CInt(words(0))
-                f_seconds = CInt(CStr(CInt((CDbl("0" & DecimalSep & words(1)) / 100) * 60 * 100)))
+                f_seconds = CInt((CDbl("0" & DecimalSep & words(1)) / 100) * 60 * 100)
             End If
         Catch ex As Exception
             f_minutes = 0

@@ -52,7 +52,6 @@ Module GroundModul
         Dim d As Double 'minutes in double
         Dim MinSpl() As String 'splitted  minutes
         Dim Minuten As Integer 'minutes in integer
-        Dim SekundenPre As Integer
         Dim Sekunden As Integer
 
         Form1.OpenFileDialog1.FileName = "" 'marking no file chosen
@@ -224,9 +223,7 @@ Module GroundModul
                     ' The fraction is rebuilt as a number and turned into seconds; the /100 and
                     ' *100 cancel. Example: 200 s gives d = 3.333…, so 0.333… * 60 = 19.99…, which
                     ' rounds to 20 and shows [03:20].
-                    SekundenPre = (("0" & DecimalSep & MinSpl(1)) / 100 * 60) * 100
-
-                    Sekunden = SekundenPre
+                    Sekunden = (("0" & DecimalSep & MinSpl(1)) / 100 * 60) * 100
                 End If
 
 

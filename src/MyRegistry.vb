@@ -87,7 +87,7 @@ Module MyRegistry
             ' A missing key or value returns "", the same as a stored empty string.
             RegOpen = key.OpenSubKey(sKey, True)
             'return sEntrys value
-            ReadValue = CStr(RegOpen.GetValue(sEntry).ToString)
+            ReadValue = RegOpen.GetValue(sEntry).ToString
             RegOpen.Close()
         Catch
             Return ""
